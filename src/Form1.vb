@@ -151,7 +151,7 @@ Public Class Form1
     End Sub
 
     Sub Refresh(intID As Integer)
-        cboClasses.DataSource = _classes
+        carregaCombo()
         cboClasses.Refresh()
         cboClasses.SelectedIndex = intID
     End Sub

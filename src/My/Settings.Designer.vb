@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Host=localhost;Database=escola;Username=escola;Password=escola")> _
+        Public ReadOnly Property EscolaConnectionString() As String
+            Get
+                Return CType(Me("EscolaConnectionString"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
