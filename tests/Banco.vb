@@ -1,9 +1,16 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The tests' database (escola_testes, from App.config): every test class starts from empty tables.
+''' The tests' database: every test starts from empty tables.
 ''' </summary>
 Public MustInherit Class TesteComBanco
+
+    ' The program's setting, pointed at the tests' own database escola_testes (Mono's settings
+    ' provider does not read a test assembly's App.config).
+    Shared Sub New()
+        Dim conexao As New Npgsql.NpgsqlConnectionStringBuilder(Global.CamadaWin.My.MySettings.Default.EscolaConnectionString) With {.Database = "escola_testes"}
+        Global.CamadaWin.My.MySettings.Default("EscolaConnectionString") = conexao.ConnectionString
+    End Sub
 
     Protected Sub New()
         CamadaBLL.AcessoDados.Executar("TRUNCATE Alunos, Classes RESTART IDENTITY")
