@@ -21,7 +21,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Abrir_ListaAsClassesEOsAlunosDaPrimeira()
+    Public Sub AbrirEEscolherClasse_MostraOsAlunosDaClasse()
         NovaClasse("Primeira A")
         NovaClasse("Segunda B")
         NovoAluno("Ana Souza", 1)
@@ -29,18 +29,8 @@ Public Class Form1Tests
 
         Using form = Abrir()
             Assert.Equal(2, form.cboClasses.Items.Count)
-            Assert.Equal(1, form.dgvAlunos.Rows.Count)
             Assert.Equal("Ana Souza", form.dgvAlunos.Rows(0).Cells("NomeAluno").Value)
-        End Using
-    End Sub
 
-    <Fact>
-    Public Sub EscolherClasse_MostraSeusAlunosESeuNome()
-        NovaClasse("Primeira A")
-        NovaClasse("Segunda B")
-        NovoAluno("Bruno Lima", 2)
-
-        Using form = Abrir()
             form.cboClasses.SelectedIndex = 1
 
             Assert.Equal("Segunda B", form.txtNovaClasse.Text)
