@@ -61,7 +61,7 @@ Public Class Form1
         End If
         Dim oClasseBLL As New CamadaBLL.ClasseBLL
         Dim classe As CamadaDTO.Classe
-        classe = oClasseBLL.GetClassePorCodigo(cboClasses.SelectedIndex + 1)
+        classe = oClasseBLL.GetClassePorCodigo(_classes(cboClasses.SelectedIndex).ClasseId)
 
         If Not IsNothing(classe) Then
             carregaGrid(classe.ClasseId)
@@ -78,6 +78,9 @@ Public Class Form1
 
             btnNovaClasse.Text = "Cancelar"
             btnSalvarClasse.Enabled = True
+            ' Under Mono a bound combo sent to -1 from a later item goes back to its first one; from
+            ' there the second -1 below holds.
+            cboClasses.SelectedIndex = -1
             txtNovaClasse.Text = ""
             ' Index -1 is what the save routine reads as insert mode.
             cboClasses.SelectedIndex = -1
@@ -91,6 +94,8 @@ Public Class Form1
             grpAlunos.Visible = True
             grpAlunos.Enabled = True
             btnNovaClasse.Text = "Nova Classe"
+            ' Back to a selected class, so that Salvar renames it instead of inserting.
+            If cboClasses.Items.Count > 0 Then cboClasses.SelectedIndex = 0
 
         End If
 
@@ -111,7 +116,7 @@ Public Class Form1
 
         ' Names shorter than five characters are refused before anything is sent to the business
         ' layer.
-        If txtNovaClasse.Text = String.Empty Or txtNovaClasse.Text.Length < 5 Then
+        If txtNovaClasse.Text.Trim = String.Empty Or txtNovaClasse.Text.Trim.Length < 5 Then
             MsgBox("Informe o nome da nova classe (minímo 5 caracteres).")
             txtNovaClasse.Focus()
             Return
@@ -141,7 +146,8 @@ Public Class Form1
             Refresh(cboClasses.SelectedIndex)
             grpNovaClasse.Visible = True
             grpAlunos.Enabled = True
-            btnSalvarClasse.Enabled = False
+            btnNovaClasse.Text = "Nova Classe"
+            btnSalvarClasse.Enabled = True
         Else
             MessageBox.Show("Ocorreu um erro ao atualizar os dados !!")
             btnSalvarClasse.Enabled = False
@@ -185,11 +191,13 @@ Public Class Form1
         Dim oClasseBLL As New CamadaBLL.ClasseBLL
 
         Try
-            classe = oClasseBLL.GetClassePorCodigo(cboClasses.SelectedIndex + 1)
+            classe = oClasseBLL.GetClassePorCodigo(_classes(cboClasses.SelectedIndex).ClasseId)
             aluno.ClasseId = classe.ClasseId
             aluno.NomeAluno = txtNovoAluno.Text
             aluno.Acao = CamadaWin.FlagAction.Insert
             oAlunoBLL.SalvaAluno(aluno)
+            carregaGrid(aluno.ClasseId)
+            txtNovoAluno.Text = ""
             MessageBox.Show("Dados do aluno atualizado com sucesso !!")
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -1,6 +1,5 @@
 ''' <summary>
-''' The jobs of the screen, run on Form1 itself (under a display: Xvfb without a desktop). The
-''' paths that end in a message box are tried by hand.
+''' The jobs of the screen, run on Form1 itself (under a display: Xvfb without a desktop).
 ''' </summary>
 Public Class Form1Tests
     Inherits TesteComBanco
@@ -10,6 +9,25 @@ Public Class Form1Tests
         form.Show()
         Return form
     End Function
+
+    ' Closes the message box that the next click opens, as a user would.
+    Private Shared Sub FecharMensagem()
+        Dim relogio As New Timer With {.Interval = 100}
+        AddHandler relogio.Tick, Sub()
+                                     For Each aberta As Form In Application.OpenForms
+                                         If TypeOf aberta IsNot Form1 Then relogio.Stop() : aberta.Close() : Exit For
+                                     Next
+                                 End Sub
+        relogio.Start()
+    End Sub
+
+    ' Ids 1 and 3: the class with id 2 was deleted, so ids no longer follow the list.
+    Private Shared Sub DuasClassesSemAId2()
+        NovaClasse("Primeira A")
+        NovaClasse("Apagada X")
+        NovaClasse("Segunda B")
+        CamadaBLL.AcessoDados.Executar("DELETE FROM Classes WHERE ClasseId = 2")
+    End Sub
 
     <Fact>
     Public Sub Abrir_SemClasses_ComboEGradeVaziasComColunas()
@@ -22,10 +40,9 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AbrirEEscolherClasse_MostraOsAlunosDaClasse()
-        NovaClasse("Primeira A")
-        NovaClasse("Segunda B")
+        DuasClassesSemAId2()
         NovoAluno("Ana Souza", 1)
-        NovoAluno("Bruno Lima", 2)
+        NovoAluno("Bruno Lima", 3)
 
         Using form = Abrir()
             Assert.Equal(2, form.cboClasses.Items.Count)
@@ -42,10 +59,13 @@ Public Class Form1Tests
     <Fact>
     Public Sub NovaClasseECancelar_VoltaAoModoNormal()
         NovaClasse("Primeira A")
+        NovaClasse("Segunda B")
 
         Using form = Abrir()
+            form.cboClasses.SelectedIndex = 1
             form.btnNovaClasse.PerformClick()
             Assert.Equal(-1, form.cboClasses.SelectedIndex)
+            Assert.Equal("", form.txtNovaClasse.Text)
             Assert.Equal("Cancelar", form.btnNovaClasse.Text)
             Assert.False(form.grpAlunos.Enabled)
 
@@ -66,6 +86,20 @@ Public Class Form1Tests
 
             Assert.Equal("Primeira Renomeada", form.cboClasses.Text)
             Assert.Equal("Primeira Renomeada", form.cboClasses.GetItemText(form.cboClasses.Items(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalvarAluno_FicaNaClasseEscolhida()
+        DuasClassesSemAId2()
+
+        Using form = Abrir()
+            form.cboClasses.SelectedIndex = 1
+            form.txtNovoAluno.Text = "Bruno Lima"
+            FecharMensagem()
+            form.btnSalvarAluno.PerformClick()
+
+            Assert.Equal("Bruno Lima", Assert.Single(New CamadaBLL.AlunosBLL().GetAlunosPorClasse(3)).NomeAluno)
         End Using
     End Sub
 

@@ -5,7 +5,7 @@ Namespace CamadaBLL
     ''' </summary>
     Public Class ClasseBLL
 
-        ''' <summary>Every class, ordered by ClasseId: Form1 picks a class by combo index + 1.</summary>
+        ''' <summary>Every class, ordered by ClasseId.</summary>
         Public Function GetTodasClasses() As List(Of CamadaDTO.Classe)
             Return Consultar("SELECT ClasseId, NomeClasse FROM Classes ORDER BY ClasseId", AddressOf LerClasse)
         End Function
