@@ -128,12 +128,12 @@ Public Class Form1
         If cboClasses.SelectedIndex = -1 Then
             classe.Acao = CamadaWin.FlagAction.Insert
         Else
-            classe.ClasseId = CType(cboClasses.SelectedValue, String)
+            classe.ClasseId = CInt(cboClasses.SelectedValue)
             classe.Acao = CamadaWin.FlagAction.Update
         End If
 
 
-        salvou = CBool(oClasseBLL.Salvar(classe))
+        salvou = oClasseBLL.Salvar(classe)
 
         If salvou Then
             MessageBox.Show("Dados Atualizados com sucesso !")
