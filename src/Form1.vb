@@ -156,10 +156,10 @@ Public Class Form1
         End If
     End Sub
 
-    Sub Refresh(intID As Integer)
+    Sub Refresh(indice As Integer)
         carregaCombo()
         cboClasses.Refresh()
-        cboClasses.SelectedIndex = intID
+        cboClasses.SelectedIndex = indice
     End Sub
 
     Private Sub btnSalvarAluno_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarAluno.Click
