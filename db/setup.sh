@@ -6,7 +6,12 @@
 set -euo pipefail
 db=${1:-escola}
 cd "$(dirname "$0")"
-pg_lsclusters -h | grep -q online || service postgresql start
+if ! pg_lsclusters -h | grep -q online; then
+    # a server killed without shutdown leaves its socket lock behind, and a live process
+    # of postgres that has since taken its pid keeps the new server from starting
+    rm -f /var/run/postgresql/.s.PGSQL.*.lock
+    service postgresql start
+fi
 como_postgres() { runuser -u postgres -- psql -v ON_ERROR_STOP=1 -tAc "$1"; }
 [ -n "$(como_postgres "SELECT 1 FROM pg_roles WHERE rolname = 'escola'")" ] ||
     como_postgres "CREATE ROLE escola LOGIN PASSWORD 'escola'"
